@@ -226,10 +226,10 @@ Public Class DirectoryBar
 
             ' For theme "Gray", this loads <exe folder>\Images\Gray\Bubble 3.png. A missing file
             ' makes the Bitmap constructor throw.
-            cmdSetName.Image = New Bitmap(strGetPath & "\Images\" & m_objDirectoryData.strThemeColor & "\Bubble 3.png")
-            cmdSetPath.Image = New Bitmap(strGetPath & "\Images\" & m_objDirectoryData.strThemeColor & "\Folder2.png")
-            cmdSelected.Image = New Bitmap(strGetPath & "\Images\" & m_objDirectoryData.strThemeColor & "\Flag.png")
-            cmdEdit.Image = New Bitmap(strGetPath & "\Images\" & m_objDirectoryData.strThemeColor & "\Write.png")
+            cmdSetName.Image = New Bitmap(strGetPath & "/Images/" & m_objDirectoryData.strThemeColor & "/Bubble 3.png")
+            cmdSetPath.Image = New Bitmap(strGetPath & "/Images/" & m_objDirectoryData.strThemeColor & "/Folder2.png")
+            cmdSelected.Image = New Bitmap(strGetPath & "/Images/" & m_objDirectoryData.strThemeColor & "/Flag.png")
+            cmdEdit.Image = New Bitmap(strGetPath & "/Images/" & m_objDirectoryData.strThemeColor & "/Write.png")
         End If
     End Sub
 
@@ -254,10 +254,10 @@ Public Class DirectoryBar
 
             ' These are the same four file names as in msub_setDirectoryData, so keep both lists
             ' in step. A Nothing argument fails at the Trim check above.
-            cmdSetName.Image = New Bitmap(strGetPath & "\Images\" & strThemeColor & "\Bubble 3.png")
-            cmdSetPath.Image = New Bitmap(strGetPath & "\Images\" & strThemeColor & "\Folder2.png")
-            cmdSelected.Image = New Bitmap(strGetPath & "\Images\" & strThemeColor & "\Flag.png")
-            cmdEdit.Image = New Bitmap(strGetPath & "\Images\" & strThemeColor & "\Write.png")
+            cmdSetName.Image = New Bitmap(strGetPath & "/Images/" & strThemeColor & "/Bubble 3.png")
+            cmdSetPath.Image = New Bitmap(strGetPath & "/Images/" & strThemeColor & "/Folder2.png")
+            cmdSelected.Image = New Bitmap(strGetPath & "/Images/" & strThemeColor & "/Flag.png")
+            cmdEdit.Image = New Bitmap(strGetPath & "/Images/" & strThemeColor & "/Write.png")
 
             'データを更新したフラグをON
             f_blnEdit = True

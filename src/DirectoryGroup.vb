@@ -209,11 +209,11 @@ Public Class DirectoryGroup
         ' strGroupName must not be Nothing. Icons are loaded from Images\<theme colour>\ beside
         ' the program, so each theme folder needs all five files.
         lblGroupName.Text = m_objGroupData.strGroupName.Trim
-        cmdSetGroupName.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Bubble 3.png")
-        cmdAdd.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Plus.png")
-        cmdDelete.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Minus.png")
-        cmdSetting.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Gear.png")
-        cmdSelected.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Flag.png")
+        cmdSetGroupName.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Bubble 3.png")
+        cmdAdd.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Plus.png")
+        cmdDelete.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Minus.png")
+        cmdSetting.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Gear.png")
+        cmdSelected.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Flag.png")
         ' This must be set before the count below so that the height uses the loaded open state.
         If m_objGroupData.intOpen = 1 Then
             f_blnSize = True
@@ -249,11 +249,11 @@ Public Class DirectoryGroup
                 ' Recounting applies the new line limits to the height.
                 lblControlCounter.Text = mfnc_intControlCount().ToString
                 '画像を書き換える
-                cmdSetGroupName.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Bubble 3.png")
-                cmdAdd.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Plus.png")
-                cmdDelete.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Minus.png")
-                cmdSetting.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Gear.png")
-                cmdSelected.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\Images\" & m_objGroupData.strThemeColor & "\Flag.png")
+                cmdSetGroupName.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Bubble 3.png")
+                cmdAdd.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Plus.png")
+                cmdDelete.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Minus.png")
+                cmdSetting.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Gear.png")
+                cmdSelected.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Flag.png")
                 'ディレクトリのテーマカラーを変更する
                 If FlowLayoutPanel1.Controls.Count > 0 Then
                     Dim objDirctory As DirectoryBar = Nothing

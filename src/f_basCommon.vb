@@ -5,7 +5,7 @@ Friend Module f_basCommon
     ''' <summary>
     ''' The INI file always sits in the program's own folder.
     ''' </summary>
-    Private m_strIniFileName As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\ExplorerManager.ini"
+    Private m_strIniFileName As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/ExplorerManager.ini"
     Friend f_objIni As New ZenvaVex.edtIniD(m_strIniFileName)
     Friend f_blnEdit As Boolean = False
 
