@@ -67,15 +67,16 @@ Public Class DirectoryBar
     Private Sub cmdSetName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSetName.Click
         If Not m_blnSelected Then
             '名称入力ボックスの表示
-            m_objDirectoryData.strPathName = InputBox("フォルダーにわかりやすい名称を入力してください", "フォルダー名称", lblDirectoryName.Text)
+            Dim strPathName As String = InputBox("フォルダーにわかりやすい名称を入力してください", "フォルダー名称", lblDirectoryName.Text)
             '入力されたデータが空白ならメッセージを表示
-            If m_objDirectoryData.strPathName.Trim.Length = 0 Then
+            If strPathName.Trim.Length = 0 Then
                 ' Cancel also returns an empty string, so it stops here too and the label keeps
                 ' its old text.
                 MsgBox("正しい名称を入力して下さい", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "フォルダー名称")
                 Exit Sub
             End If
 
+            m_objDirectoryData.strPathName = strPathName
             lblDirectoryName.Text = m_objDirectoryData.strPathName.Trim
             f_blnEdit = True
         End If

@@ -44,6 +44,7 @@ Public Class DirectoryGroup
             Exit Sub
         End If
         lblGroupName.Text = strGroupName.Trim
+        m_objGroupData.strGroupName = lblGroupName.Text
 
     End Sub
 
