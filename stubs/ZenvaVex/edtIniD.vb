@@ -23,11 +23,11 @@ Public Class edtIniD
             Dim lstLines As New List(Of String)
             If IO.File.Exists(m_strFileName) Then lstLines.AddRange(IO.File.ReadAllLines(m_strFileName))
             Dim strEntry As String = strKey & "=" & strValue
-            Dim intLine As Integer = mfnc_intFindKey(lstLines.ToArray(), strSection, strKey)
+            Dim intLine As Integer = mfnc_intFindKey(lstLines, strSection, strKey)
             If intLine >= 0 Then
                 lstLines(intLine) = strEntry
             Else
-                Dim intSection As Integer = mfnc_intFindSection(lstLines.ToArray(), strSection)
+                Dim intSection As Integer = mfnc_intFindSection(lstLines, strSection)
                 If intSection < 0 Then
                     lstLines.Add("[" & strSection & "]")
                     lstLines.Add(strEntry)
@@ -47,18 +47,18 @@ Public Class edtIniD
         End Try
     End Function
 
-    Private Function mfnc_intFindSection(ByVal aryLines() As String, ByVal strSection As String) As Integer
-        For intLine As Integer = 0 To aryLines.Length - 1
-            If String.Equals(aryLines(intLine).Trim(), "[" & strSection & "]", StringComparison.OrdinalIgnoreCase) Then Return intLine
+    Private Function mfnc_intFindSection(ByVal lstLines As IList(Of String), ByVal strSection As String) As Integer
+        For intLine As Integer = 0 To lstLines.Count - 1
+            If String.Equals(lstLines(intLine).Trim(), "[" & strSection & "]", StringComparison.OrdinalIgnoreCase) Then Return intLine
         Next
         Return -1
     End Function
 
-    Private Function mfnc_intFindKey(ByVal aryLines() As String, ByVal strSection As String, ByVal strKey As String) As Integer
-        Dim intSection As Integer = mfnc_intFindSection(aryLines, strSection)
+    Private Function mfnc_intFindKey(ByVal lstLines As IList(Of String), ByVal strSection As String, ByVal strKey As String) As Integer
+        Dim intSection As Integer = mfnc_intFindSection(lstLines, strSection)
         If intSection < 0 Then Return -1
-        For intLine As Integer = intSection + 1 To aryLines.Length - 1
-            Dim strLine As String = aryLines(intLine).Trim()
+        For intLine As Integer = intSection + 1 To lstLines.Count - 1
+            Dim strLine As String = lstLines(intLine).Trim()
             If strLine.StartsWith("[") Then Exit For
             Dim intEqual As Integer = strLine.IndexOf("="c)
             If intEqual > 0 AndAlso String.Equals(strLine.Substring(0, intEqual).Trim(), strKey, StringComparison.OrdinalIgnoreCase) Then Return intLine
