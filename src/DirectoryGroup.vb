@@ -45,6 +45,7 @@ Public Class DirectoryGroup
         End If
         lblGroupName.Text = strGroupName.Trim
         m_objGroupData.strGroupName = lblGroupName.Text
+        f_blnEdit = True
 
     End Sub
 
@@ -77,7 +78,10 @@ Public Class DirectoryGroup
                 For i As Integer = FlowLayoutPanel1.Controls.Count - 1 To 0 Step -1
 
                     objDirectory = DirectCast(DirectCast(FlowLayoutPanel1.Controls, System.Windows.Forms.Control.ControlCollection).Item(i), DirectoryBar)
-                    If objDirectory.Selected Then FlowLayoutPanel1.Controls.Remove(objDirectory)
+                    If objDirectory.Selected Then
+                        FlowLayoutPanel1.Controls.Remove(objDirectory)
+                        f_blnEdit = True
+                    End If
                 Next
             End If
         Catch excError As Exception
@@ -89,8 +93,9 @@ Public Class DirectoryGroup
 
     'Dir数返却処理()
     Private Function mfnc_intControlCount(Optional ByVal blnSelected As Boolean = False) As Integer
-        ' Every call also resizes the group, so the counter refresh after adding, deleting,
-        ' toggling or changing settings is what applies the new height.
+        ' A count of all entries also resizes the group, so the counter refresh after adding,
+        ' deleting, toggling or changing settings is what applies the new height. A count of the
+        ' selected entries leaves the height alone.
         Dim intCnt As Integer = 0
         Try
             If FlowLayoutPanel1.Controls.Count > 0 Then
@@ -110,6 +115,7 @@ Public Class DirectoryGroup
             End If
         Catch excError As Exception
         End Try
+        If blnSelected Then Return intCnt
         ' The height follows the entry count, kept between intMinLine and intMaxLine rows of 22
         ' pixels below a 28-pixel header. With the default range of 0 to 5, seven entries give 28
         ' + 5 * 22 = 138 and three give 94. A collapsed group shows only the header.

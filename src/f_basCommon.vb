@@ -13,8 +13,9 @@ Friend Module f_basCommon
     Friend Function ffnc_blnDeleteIniFile() As Boolean
         Dim blnResult As Boolean = False
         Try
-            ' The function returns False when Kill fails, such as when the file does not exist.
-            Kill(m_strIniFileName)
+            ' A missing file counts as deleted; the function returns False when the file cannot be
+            ' deleted.
+            System.IO.File.Delete(m_strIniFileName)
             blnResult = True
         Catch excError As Exception
         End Try

@@ -77,6 +77,11 @@ Public Class DirectoryGroupTests
         Using objForm = Open("[GROUP]", mcst_strGroup, "[0]", "0=a,/a", "1=b,/b")
             Dim objGroup As Control = Items(objForm)(0)
             Dim objRow As Control = Items(objGroup)(0)
+            ' Flagging a row, or clearing its flag, keeps the group's height.
+            Click(objRow, "cmdSelected")
+            Assert.Equal(28 + 2 * 22, objGroup.Height)
+            Click(objRow, "cmdSelected")
+            Assert.Equal(28 + 2 * 22, objGroup.Height)
             Click(objRow, "cmdSelected")
             Assert.Equal(Color.LightPink, objRow.BackColor)
             Assert.Equal(Color.LightPink, objGroup.BackColor)

@@ -54,6 +54,18 @@ Public Class Form1Tests
             Assert.Equal({"パス"}, Items(aryGroups(1)).Select(Function(r) TextOf(r, "lblPath")))
             ' The added group was never expanded, so it loads collapsed.
             Assert.Equal(28, aryGroups(1).Height)
+            ' Saving with no groups deletes the INI; a later save writes it anew.
+            For Each objGroup As Control In aryGroups
+                Click(objGroup, "cmdSelected")
+            Next
+            Click(objForm, "cmdDelete")
+            Assert.Empty(Answering(Sub() Click(objForm, "cmdSave")))
+            Assert.False(IO.File.Exists(IniFile))
+            Click(objForm, "cmdAdd")
+            Assert.Equal({"ExplorerManager"}, Answering(Sub() Click(objForm, "cmdSave"), Press("OK")))
+        End Using
+        Using objForm = Open(IO.File.ReadAllLines(IniFile))
+            Assert.Equal({"グループ名称"}, Items(objForm).Select(Function(g) TextOf(g, "lblGroupName")))
         End Using
     End Sub
 
@@ -65,9 +77,22 @@ Public Class Form1Tests
         End Using
         Assert.Contains("0=グループ名称,5,0,Gray,0", IO.File.ReadAllLines(IniFile))
         ' Saved, so closing again asks nothing.
-        Using objForm = Open()
+        Using objForm = Open("[GROUP]", "0=A,5,0,Gray,1", "[0]", "0=x,/tmp/x")
             Assert.Empty(Answering(Sub() objForm.Close()))
         End Using
+        ' A group rename alone, then a row delete alone, is an edit too.
+        Using objForm = Open(IO.File.ReadAllLines(IniFile))
+            Answering(Sub() Click(Items(objForm)(0), "cmdSetGroupName"), Press("OK", "B"))
+            Assert.Equal({"ExplorerManager", "ExplorerManager"}, Answering(Sub() objForm.Close(), Press("Yes"), Press("OK")))
+        End Using
+        Assert.Contains("0=B,5,0,Gray,1", IO.File.ReadAllLines(IniFile))
+        Using objForm = Open(IO.File.ReadAllLines(IniFile))
+            Dim objGroup As Control = Items(objForm)(0)
+            Click(Items(objGroup)(0), "cmdSelected")
+            Click(objGroup, "cmdDelete")
+            Assert.Equal({"ExplorerManager", "ExplorerManager"}, Answering(Sub() objForm.Close(), Press("Yes"), Press("OK")))
+        End Using
+        Assert.DoesNotContain("0=x,/tmp/x", IO.File.ReadAllLines(IniFile))
     End Sub
 
     <Fact>
