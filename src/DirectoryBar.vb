@@ -69,9 +69,9 @@ Public Class DirectoryBar
             '名称入力ボックスの表示
             Dim strPathName As String = InputBox("フォルダーにわかりやすい名称を入力してください", "フォルダー名称", lblDirectoryName.Text)
             '入力されたデータが空白ならメッセージを表示
-            If strPathName.Trim.Length = 0 Then
+            If strPathName.Trim.Length = 0 OrElse strPathName.Contains(",") Then
                 ' Cancel also returns an empty string, so it stops here too and the label keeps
-                ' its old text.
+                ' its old text. A comma would end the name early in the saved row line.
                 MsgBox("正しい名称を入力して下さい", MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "フォルダー名称")
                 Exit Sub
             End If

@@ -38,8 +38,8 @@ Public Class DirectoryGroup
         strGroupName = InputBox("グループ名称を入力してください", "グループ名称", lblGroupName.Text)
 
         ' InputBox returns an empty string on Cancel, so cancelling shows the same warning as a
-        ' blank name.
-        If strGroupName.Trim.Length = 0 Then
+        ' blank name. A comma would split the saved group line, so it is refused too.
+        If strGroupName.Trim.Length = 0 OrElse strGroupName.Contains(",") Then
             MsgBox("正しい名称を入力して下さい", MsgBoxStyle.Exclamation, "フォルダー名称")
             Exit Sub
         End If

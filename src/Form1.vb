@@ -56,10 +56,11 @@ Public Class Form1
                         Exit For
                     End If
 
-                    aryDirdata = strWork.Split(CChar(","))
-                    ' Entries without exactly two fields are skipped, so a path containing a
-                    ' comma, such as "Docs,C:\a,b", is dropped. The array is sized by the key
-                    ' index, so a skipped entry leaves an empty element if a later entry is kept.
+                    aryDirdata = strWork.Split(New Char() {","c}, 2)
+                    ' The name ends at the first comma, so a path containing a comma, such as
+                    ' "Docs,C:\a,b", is kept whole. Entries without a comma are skipped. The array is
+                    ' sized by the key index, so a skipped entry leaves an empty element if a later
+                    ' entry is kept.
                     If aryDirdata.Length = 2 Then
                         ReDim Preserve .aryDirectoryData(intDir)
                         .aryDirectoryData(intDir).strPathName = aryDirdata(0).Trim

@@ -12,6 +12,7 @@ Public Class DirectoryBarTests
             Assert.Equal({"フォルダー名称"}, Answering(Sub() Click(objRow, "cmdSetName"), Press("OK", "書類")))
             Assert.Equal({"フォルダー名称", "フォルダー名称"}, Answering(Sub() Click(objRow, "cmdSetName"), Press("Cancel"), Press("OK")))
             Assert.Equal({"フォルダー名称", "フォルダー名称"}, Answering(Sub() Click(objRow, "cmdSetName"), Press("OK", " "), Press("OK")))
+            Assert.Equal({"フォルダー名称", "フォルダー名称"}, Answering(Sub() Click(objRow, "cmdSetName"), Press("OK", "a,b"), Press("OK")))
             Assert.Equal("書類", TextOf(objRow, "lblDirectoryName"))
             Answering(Sub() Click(objForm, "cmdSave"), Press("OK"))
         End Using

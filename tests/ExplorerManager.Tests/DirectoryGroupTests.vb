@@ -28,6 +28,7 @@ Public Class DirectoryGroupTests
                                                            End Sub)
             Assert.Equal("Work", strShown)
             Assert.Equal({"グループ名称", "フォルダー名称"}, Answering(Sub() Click(objGroup, "cmdSetGroupName"), Press("OK", "  "), Press("OK")))
+            Assert.Equal({"グループ名称", "フォルダー名称"}, Answering(Sub() Click(objGroup, "cmdSetGroupName"), Press("OK", "A,B"), Press("OK")))
             Assert.Equal("Work", TextOf(objGroup, "lblGroupName"))
         End Using
     End Sub

@@ -28,7 +28,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub LoadSkipsBadRowsDefaultsOpenAndStopsAtBadGroupLine()
-        Using objForm = Open("[GROUP]", "0=A,5,0,Gray", "1=B,5", "2=C,5,0,Gray,1", "[0]", "0=x,/tmp/x,extra", "1=y,/tmp/y")
+        Using objForm = Open("[GROUP]", "0=A,5,0,Gray", "1=B,5", "2=C,5,0,Gray,1", "[0]", "0=x", "1=y,/tmp/y")
             Dim aryGroups() As Control = Items(objForm)
             Assert.Equal({"A"}, aryGroups.Select(Function(g) TextOf(g, "lblGroupName")))
             ' The skipped row keeps its place as an empty row.
@@ -40,7 +40,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub SaveWritesIniThatLoadsBack()
-        Using objForm = Open("[GROUP]", "0=仕事,5,0,Red,1", "[0]", "0=書類,/tmp/a")
+        Using objForm = Open("[GROUP]", "0=仕事,5,0,Red,1", "[0]", "0=書類,/tmp/a,b")
             Click(objForm, "cmdAdd")
             Click(Items(objForm)(1), "cmdAdd")
             Assert.Equal({"ExplorerManager"}, Answering(Sub() Click(objForm, "cmdSave"), Press("OK")))
@@ -49,7 +49,7 @@ Public Class Form1Tests
             Dim aryGroups() As Control = Items(objForm)
             Assert.Equal({"仕事", "グループ名称"}, aryGroups.Select(Function(g) TextOf(g, "lblGroupName")))
             Assert.Equal({"書類"}, Items(aryGroups(0)).Select(Function(r) TextOf(r, "lblDirectoryName")))
-            Assert.Equal({"/tmp/a"}, Items(aryGroups(0)).Select(Function(r) TextOf(r, "lblPath")))
+            Assert.Equal({"/tmp/a,b"}, Items(aryGroups(0)).Select(Function(r) TextOf(r, "lblPath")))
             Assert.Equal(Color.Red.ToArgb(), IconColor(aryGroups(0), "cmdAdd"))
             Assert.Equal({"パス"}, Items(aryGroups(1)).Select(Function(r) TextOf(r, "lblPath")))
             ' The added group was never expanded, so it loads collapsed.
