@@ -107,7 +107,7 @@ Public Class DirectoryBar
             'フォルダー選択ダイアログの表示
             If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
                 'パス名称を取得
-                m_objDirectoryData.strPath = FolderBrowserDialog1.SelectedPath.ToString.Trim
+                m_objDirectoryData.strPath = FolderBrowserDialog1.SelectedPath.Trim
                 'ラベルにパスを表示
                 lblPath.Text = m_objDirectoryData.strPath
                 f_blnEdit = True

@@ -77,7 +77,7 @@ Public Class DirectoryGroup
                 ' still to be visited.
                 For i As Integer = FlowLayoutPanel1.Controls.Count - 1 To 0 Step -1
 
-                    objDirectory = DirectCast(DirectCast(FlowLayoutPanel1.Controls, System.Windows.Forms.Control.ControlCollection).Item(i), DirectoryBar)
+                    objDirectory = DirectCast(FlowLayoutPanel1.Controls.Item(i), DirectoryBar)
                     If objDirectory.Selected Then
                         FlowLayoutPanel1.Controls.Remove(objDirectory)
                         f_blnEdit = True
@@ -103,7 +103,7 @@ Public Class DirectoryGroup
                 For intCnt1 As Integer = 0 To FlowLayoutPanel1.Controls.Count - 1
                     ' The panel must hold only DirectoryBar controls. Any other control throws,
                     ' and the caught error leaves the count taken so far.
-                    objDirectory = DirectCast(DirectCast(FlowLayoutPanel1.Controls, System.Windows.Forms.Control.ControlCollection).Item(intCnt1), DirectoryBar)
+                    objDirectory = DirectCast(FlowLayoutPanel1.Controls.Item(intCnt1), DirectoryBar)
                     If blnSelected = True Then
                         If objDirectory.Selected = True Then
                             intCnt += 1
@@ -194,7 +194,7 @@ Public Class DirectoryGroup
                 ReDim objResult.aryDirectoryData(FlowLayoutPanel1.Controls.Count - 1)
                 Dim objDirectory As DirectoryBar = Nothing
             For intCnt1 As Integer = 0 To FlowLayoutPanel1.Controls.Count - 1
-                objDirectory = DirectCast(DirectCast(FlowLayoutPanel1.Controls, System.Windows.Forms.Control.ControlCollection).Item(intCnt1), DirectoryBar)
+                objDirectory = DirectCast(FlowLayoutPanel1.Controls.Item(intCnt1), DirectoryBar)
                     objResult.aryDirectoryData(intCnt1).strPathName = objDirectory.DirectoryData.strPathName
                     objResult.aryDirectoryData(intCnt1).strPath = objDirectory.DirectoryData.strPath
                     objResult.aryDirectoryData(intCnt1).strThemeColor = m_objGroupData.strThemeColor
@@ -265,7 +265,7 @@ Public Class DirectoryGroup
                 If FlowLayoutPanel1.Controls.Count > 0 Then
                     Dim objDirctory As DirectoryBar = Nothing
                     For intCnt1 As Integer = 0 To FlowLayoutPanel1.Controls.Count - 1
-                        objDirctory = DirectCast(DirectCast(FlowLayoutPanel1.Controls, System.Windows.Forms.Control.ControlCollection).Item(intCnt1), DirectoryBar)
+                        objDirctory = DirectCast(FlowLayoutPanel1.Controls.Item(intCnt1), DirectoryBar)
                         objDirctory.ChangeColor(m_objGroupData.strThemeColor)
                     Next
                 End If

@@ -30,7 +30,7 @@ Public Class Form1
                 Exit For
             End If
 
-            aryDirdata = strWork.Split(CChar(","))
+            aryDirdata = strWork.Split(","c)
             ' A group line with fewer than four fields ends loading altogether rather than
             ' skipping that group.
             If aryDirdata.Length < 4 Then Exit For
