@@ -48,12 +48,11 @@ Public Class DirectoryBar
         If Not m_blnSelected Then
 
             Dim strTarget As String            ' 起動ファイル名
-            Dim lngTaskID As Integer           ' プロセスのID
             'エクスプローラー画面表示指定
             If lblPath.Text <> "パス" Then
                 ' The quotes keep a path with spaces together as one Explorer argument.
                 strTarget = "Explorer " & """" & lblPath.Text & """"
-                lngTaskID = Shell(strTarget, AppWinStyle.NormalFocus)
+                Call Shell(strTarget, AppWinStyle.NormalFocus)
             End If
         End If
     End Sub
@@ -181,8 +180,6 @@ Public Class DirectoryBar
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub msub_setSelectedFlag()
-        Dim strDirectoryName As String = ""
-
         ' m_objBackColor holds the resting colour that MouseUp restores after the grey press
         ' highlight.
         If m_blnSelected Then
@@ -275,10 +272,8 @@ Public Class DirectoryBar
     ''' <remarks></remarks>
     Private Sub DirectoryBar_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter, lblDirectoryName.DragEnter, lblPath.DragEnter
 
-        Dim data As System.Windows.Forms.IDataObject = e.Data
-
         ' Only file-drop data is accepted. Text or other formats show no drop effect.
-        If data.GetDataPresent(System.Windows.Forms.DataFormats.FileDrop) Then
+        If e.Data.GetDataPresent(System.Windows.Forms.DataFormats.FileDrop) Then
             'ファイルがドラッグされている場合は、ドラッグ中のアイコンを変更する
             e.Effect = System.Windows.Forms.DragDropEffects.Copy
         Else

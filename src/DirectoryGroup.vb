@@ -34,8 +34,7 @@ Public Class DirectoryGroup
         ' Renaming is blocked while the group is selected.
         If m_blnSelected = True Then Exit Sub
 
-        Dim strGroupName As String
-        strGroupName = InputBox("グループ名称を入力してください", "グループ名称", lblGroupName.Text)
+        Dim strGroupName As String = InputBox("グループ名称を入力してください", "グループ名称", lblGroupName.Text)
 
         ' InputBox returns an empty string on Cancel, so cancelling shows the same warning as a
         ' blank name. A comma would split the saved group line, so it is refused too.
@@ -154,7 +153,6 @@ Public Class DirectoryGroup
     ''' selected.
     ''' </summary>
     Private Sub msub_setSelectedFlag()
-        Dim strName As String = ""
         If m_blnSelected = True Then
             m_objBackColor = Color.LightPink
 

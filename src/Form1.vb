@@ -9,8 +9,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If f_basCommon.f_blnEdit Then
-            Dim strMsg As String = "編集内容を保存しますか？"
-            If MsgBox(strMsg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
+            If MsgBox("編集内容を保存しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
                 Call mfnc_blnSave()
             End If
         End If
@@ -20,13 +19,11 @@ Public Class Form1
         Dim strWork As String = ""
         Dim groupdata As New GroupDataType
         Dim aryDirdata() As String = Nothing
-        Dim blnNone As Boolean = False
         ' Loading reads at most groups 0 to 1000 and stops at the first missing key, so a gap in
         ' the numbering hides every later group.
         For intGroup = 0 To 1000
             strWork = f_basCommon.f_objIni.gfnc_strGetIni("GROUP", intGroup.ToString, "該当なし")
             If strWork = "該当なし" Then
-                blnNone = True
                 Exit For
             End If
 
@@ -52,7 +49,6 @@ Public Class Form1
                 For intDir = 0 To 1000
                     strWork = f_basCommon.f_objIni.gfnc_strGetIni(intGroup.ToString, intDir.ToString, "該当なし")
                     If strWork = "該当なし" Then
-                        blnNone = True
                         Exit For
                     End If
 
@@ -100,9 +96,8 @@ Public Class Form1
                 Dim strWork As String = ""
                 For intGroup As Integer = 0 To Me.FlowLayoutPanel1.Controls.Count - 1
                     objGroup = CType(Me.FlowLayoutPanel1.Controls(intGroup), DirectoryGroup)
-                    strWork = ""
                     ' The field order must match what Form1_Load parses back.
-                    strWork &= objGroup.GroupData.strGroupName & "," & objGroup.GroupData.intMaxLine.ToString _
+                    strWork = objGroup.GroupData.strGroupName & "," & objGroup.GroupData.intMaxLine.ToString _
                             & "," & objGroup.GroupData.intMinLine.ToString & "," & objGroup.GroupData.strThemeColor _
                             & "," & objGroup.GroupData.intOpen.ToString
 
@@ -111,8 +106,7 @@ Public Class Form1
                     If f_basCommon.f_objIni.gfnc_blnPutIni("GROUP", intGroup.ToString, strWork) Then
                         If objGroup.GroupData.aryDirectoryData IsNot Nothing AndAlso objGroup.GroupData.aryDirectoryData.Length > 0 Then
                             For intDir As Integer = 0 To objGroup.GroupData.aryDirectoryData.Length - 1
-                                strWork = ""
-                                strWork &= objGroup.GroupData.aryDirectoryData(intDir).strPathName _
+                                strWork = objGroup.GroupData.aryDirectoryData(intDir).strPathName _
                                         & "," & objGroup.GroupData.aryDirectoryData(intDir).strPath
                                 If f_basCommon.f_objIni.gfnc_blnPutIni(intGroup.ToString, intDir.ToString, strWork) Then
 

@@ -45,8 +45,6 @@ Public Class frmGroupSetting
     End Sub
 
     Private Sub cmdEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEntry.Click
-        Dim strMsg As String = ""
-
         ' The minimum must be strictly below the maximum, so 5 and 5 is rejected. The Validating
         ' handlers have already required numeric text before this click runs.
         If CInt(txtMinLine.Text) < CInt(txtMaxLine.Text) Then
@@ -73,8 +71,7 @@ Public Class frmGroupSetting
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Else
-            strMsg = ("行数指定の大小関係が不正です。")
-            MsgBox(strMsg, MsgBoxStyle.Exclamation, "入力値エラー")
+            MsgBox("行数指定の大小関係が不正です。", MsgBoxStyle.Exclamation, "入力値エラー")
         End If
     End Sub
 
@@ -92,23 +89,19 @@ Public Class frmGroupSetting
     ''' here, not in cmdEntry_Click.
     ''' </summary>
     Private Sub txtMaxLine_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtMaxLine.Validating
-        Dim strMsg As String = ""
         If IsNumeric(txtMaxLine.Text) Then
             m_objGroupData.intMaxLine = CInt(txtMaxLine.Text)
         Else
-            strMsg = ("最大行数の指定が不正です。")
-            MsgBox(strMsg, MsgBoxStyle.Exclamation, "入力値エラー")
+            MsgBox("最大行数の指定が不正です。", MsgBoxStyle.Exclamation, "入力値エラー")
             e.Cancel = True
         End If
     End Sub
 
     Private Sub txtMinLine_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtMinLine.Validating
-        Dim strMsg As String = ""
         If IsNumeric(txtMinLine.Text) Then
             m_objGroupData.intMinLine = CInt(txtMinLine.Text)
         Else
-            strMsg = ("最少行数の指定が不正です。")
-            MsgBox(strMsg, MsgBoxStyle.Exclamation, "入力値エラー")
+            MsgBox("最少行数の指定が不正です。", MsgBoxStyle.Exclamation, "入力値エラー")
             e.Cancel = True
         End If
     End Sub
