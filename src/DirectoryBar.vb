@@ -156,8 +156,8 @@ Public Class DirectoryBar
     ''' <summary>
     ''' フォルダー情報プロパティ
     ''' </summary>
-    ''' <value>DirectoyDataType 構造体</value>
-    ''' <returns>DirectoyDataType 構造体</returns>
+    ''' <value>DirectoryDataType 構造体</value>
+    ''' <returns>DirectoryDataType 構造体</returns>
     ''' <remarks></remarks>
     Friend Property DirectoryData() As DirectoryDataType
         Get

@@ -9,7 +9,7 @@ Public Class DirectoryGroup
     Private m_objBackColor As Color = SystemColors.ActiveBorder
     Private m_objGroupData As f_basCommon.GroupDataType   'グループデータ
     Private Const mcst_intBaseHeight As Integer = 28
-    Friend f_blnSize As Boolean = False
+    Friend f_blnOpen As Boolean = False
 
     Friend Sub New()
 
@@ -24,7 +24,7 @@ Public Class DirectoryGroup
         m_objGroupData.strThemeColor = "Gray"
         m_objGroupData.intOpen = 1
         ' The group starts header-only. intOpen takes effect only when GroupData is assigned, and
-        ' until then f_blnSize stays False.
+        ' until then f_blnOpen stays False.
         Me.Height = mcst_intBaseHeight
     End Sub
 
@@ -50,12 +50,12 @@ Public Class DirectoryGroup
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
-            Dim objDirctory As New DirectoryBar
+            Dim objDirectory As New DirectoryBar
             ' The theme is applied before adding so the new bar matches the group.
-            objDirctory.ChangeColor(m_objGroupData.strThemeColor)
-            FlowLayoutPanel1.Controls.Add(objDirctory)
+            objDirectory.ChangeColor(m_objGroupData.strThemeColor)
+            FlowLayoutPanel1.Controls.Add(objDirectory)
             ' Entry selection changes recolour the group through ControlCheckedChanged.
-            AddHandler objDirctory.SelectedChanged, AddressOf ControlCheckedChanged
+            AddHandler objDirectory.SelectedChanged, AddressOf ControlCheckedChanged
             lblControlCounter.Text = mfnc_intControlCount().ToString
 
         Catch excError As Exception
@@ -118,7 +118,7 @@ Public Class DirectoryGroup
         ' The height follows the entry count, kept between intMinLine and intMaxLine rows of 22
         ' pixels below a 28-pixel header. With the default range of 0 to 5, seven entries give 28
         ' + 5 * 22 = 138 and three give 94. A collapsed group shows only the header.
-        If f_blnSize Then
+        If f_blnOpen Then
             If intCnt < m_objGroupData.intMinLine Then
                 Me.Height = mcst_intBaseHeight + m_objGroupData.intMinLine * 22
             ElseIf intCnt > m_objGroupData.intMaxLine Then
@@ -199,7 +199,7 @@ Public Class DirectoryGroup
 
             Next
             End If
-            If f_blnSize = True Then
+            If f_blnOpen = True Then
                 objResult.intOpen = 1
             Else
                 objResult.intOpen = 0
@@ -221,9 +221,9 @@ Public Class DirectoryGroup
         cmdSelected.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Flag.png")
         ' This must be set before the count below so that the height uses the loaded open state.
         If m_objGroupData.intOpen = 1 Then
-            f_blnSize = True
+            f_blnOpen = True
         Else
-            f_blnSize = False
+            f_blnOpen = False
         End If
         ' Stored entries are appended to whatever the panel already holds. With no stored entries,
         ' the counter and height are left unchanged.
@@ -261,10 +261,10 @@ Public Class DirectoryGroup
                 cmdSelected.Image = New Bitmap(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "/Images/" & m_objGroupData.strThemeColor & "/Flag.png")
                 'ディレクトリのテーマカラーを変更する
                 If FlowLayoutPanel1.Controls.Count > 0 Then
-                    Dim objDirctory As DirectoryBar = Nothing
+                    Dim objDirectory As DirectoryBar = Nothing
                     For intCnt1 As Integer = 0 To FlowLayoutPanel1.Controls.Count - 1
-                        objDirctory = DirectCast(FlowLayoutPanel1.Controls.Item(intCnt1), DirectoryBar)
-                        objDirctory.ChangeColor(m_objGroupData.strThemeColor)
+                        objDirectory = DirectCast(FlowLayoutPanel1.Controls.Item(intCnt1), DirectoryBar)
+                        objDirectory.ChangeColor(m_objGroupData.strThemeColor)
                     Next
                 End If
             End If
@@ -274,7 +274,7 @@ Public Class DirectoryGroup
     Private Sub DirectoryGroup_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
         ' Double-click toggles between expanded and header-only, and the recount applies the new
         ' height.
-        f_blnSize = Not f_blnSize
+        f_blnOpen = Not f_blnOpen
         lblControlCounter.Text = mfnc_intControlCount().ToString
     End Sub
 

@@ -160,15 +160,15 @@ Public Class Form1
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Try
             If FlowLayoutPanel1.Controls.Count > 0 Then
-                Dim cmlDelete As DirectoryGroup = Nothing
+                Dim objDirGroup As DirectoryGroup = Nothing
                 ' The loop runs backwards so that a removal does not shift the indices still to be
                 ' visited.
                 For intIndex As Integer = Me.FlowLayoutPanel1.Controls.Count - 1 To 0 Step -1
 
 
-                    cmlDelete = CType(FlowLayoutPanel1.Controls(intIndex), DirectoryGroup)
-                    If cmlDelete.Selected Then
-                        FlowLayoutPanel1.Controls.Remove(cmlDelete)
+                    objDirGroup = CType(FlowLayoutPanel1.Controls(intIndex), DirectoryGroup)
+                    If objDirGroup.Selected Then
+                        FlowLayoutPanel1.Controls.Remove(objDirGroup)
                         f_basCommon.f_blnEdit = True
                     End If
                 Next
